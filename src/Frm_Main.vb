@@ -15,14 +15,14 @@ Public Class Frm_Main
     ''' </summary>
     Private Shared ReadOnly rand As New Random()
     '##############################################################################################
-    Private Sub Frm_Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
 
         'désactive le comportement d'un lien cliquable. Pour Tab
         LinkLabelStop.TabStop = False
         LinkLabel1.TabStop = False
-        ' The form is shown first so it stands behind the modal welcome dialog.
-        Show()
+        ' Handled on Shown, not Load: Mono maps the window only after Load, and the form must
+        ' stand behind the modal welcome dialog.
         Initialiser()
         ' Bienvenue
         Dialog1.ShowDialog()
