@@ -247,8 +247,8 @@ Public Class Frm_Main
                                      678, 679, _
                                      689}
 
-        ' Random.Next excludes its upper bound, so hazard runs from 0 to 62.
-        Dim hazard As Integer = rand.Next(0, 63)
+        ' Random.Next excludes its upper bound, so hazard runs from 0 to 63.
+        Dim hazard As Integer = rand.Next(0, 64)
 
 
         SIndex = IndexBox(hazard)
