@@ -6,20 +6,6 @@ Public Class PartieTests
 
     '##############################################################################################
     <Fact>
-    Public Sub LaCibleVientDesBornesChoisies()
-
-        Using jeu = OuvrirJeu()
-            Saisir(jeu.ExtendedTextboxMax, "301", jeu.ExtendedTextboxMin)
-            Saisir(jeu.ExtendedTextboxMin, "301", jeu.ButtonGenerer)
-            jeu.ButtonGenerer.PerformClick()
-
-            ' 301 est ramené au multiple de 3 inférieur.
-            Assert.Equal("300", jeu.LabelCible.Text)
-        End Using
-
-    End Sub
-    '##############################################################################################
-    <Fact>
     Public Sub UneBorneSousDouzeOuVideRevientADouze()
 
         Using jeu = OuvrirJeu()
@@ -46,6 +32,7 @@ Public Class PartieTests
             Assert.Equal("20", jeu.ExtendedTextboxMin.Text)
 
             jeu.ButtonGenerer.PerformClick()
+            ' La cible vient des bornes choisies : 20 est ramené au multiple de 3 inférieur.
             Assert.Equal("18", jeu.LabelCible.Text)
         End Using
 
