@@ -29,6 +29,10 @@ Public Class ExtendedTextbox
     Private Const mtPLUS As String = "+"
     Private Const miKEY_BACKSPACE As Integer = 8
     Private Const miKEY_ENTER As Integer = 13
+    Private Const miKEY_CTRL_A As Integer = 1
+    Private Const miKEY_CTRL_C As Integer = 3
+    Private Const miKEY_CTRL_V As Integer = 22
+    Private Const miKEY_CTRL_X As Integer = 24
 
     Private mbIgnoreKeystroke As Boolean = False
     Private meLastKeystroke As KeyPressed
@@ -140,6 +144,7 @@ Public Class ExtendedTextbox
             SelectionLength = 0
             SelectionStart = Text.Length
         End If
+        MyBase.OnGotFocus(e)
     End Sub
 
     ''' <summary>
@@ -159,6 +164,7 @@ Public Class ExtendedTextbox
             Case Else
                 meLastKeystroke = KeyPressed.NothingSpecial
         End Select
+        MyBase.OnKeyDown(e)
     End Sub
     
     Protected Overrides Sub OnKeyPress(ByVal e As System.Windows.Forms.KeyPressEventArgs)
@@ -167,9 +173,9 @@ Public Class ExtendedTextbox
         'Range: LATIN_A-Z ; 0-9 ; SPACE
         '(???) Possible to consider LATIN_A-Z range for ASCII > 128 characters but sometimes safer not to.
         Select Case Asc(e.KeyChar)
-            ' Backspace and Enter are always let through, whatever the option, so editing and form
-            ' keys keep working.
-            Case miKEY_BACKSPACE, miKEY_ENTER 
+            ' Backspace, Enter and the select-all, copy, paste and cut shortcuts are always let
+            ' through, whatever the option, so editing, form keys and the clipboard keep working.
+            Case miKEY_BACKSPACE, miKEY_ENTER, miKEY_CTRL_A, miKEY_CTRL_C, miKEY_CTRL_V, miKEY_CTRL_X
             Case Else
                 ' The All option has no case here, so nothing is filtered.
                 Select Case _meKeystrokeOption
@@ -185,6 +191,7 @@ Public Class ExtendedTextbox
                         AllowDecompositionChar(e)
                 End Select
         End Select
+        MyBase.OnKeyPress(e)
     End Sub
 
     Protected Overrides Sub OnLeave(ByVal e As System.EventArgs)
@@ -192,6 +199,7 @@ Public Class ExtendedTextbox
             ' Assigning Text raises TextChanged even when nothing was trimmed.
             Me.Text = Me.Text.Trim
         End If
+        MyBase.OnLeave(e)
     End Sub
     
     Private Sub AllowLettersOnly(ByVal e As System.Windows.Forms.KeyPressEventArgs)
@@ -241,8 +249,9 @@ Public Class ExtendedTextbox
                 Case mtMinus
                     'Minus allowed only at beginning
                     If _mbMinusSign Then
-                        ' The minus sign is accepted only when the selection starts at position 0.
-                        If SelectionStart > 0 Then
+                        ' The minus sign is accepted only when the selection starts at position 0,
+                        ' and not in front of a minus sign that the selection leaves in place.
+                        If SelectionStart > 0 Or (SelectionLength = 0 And Text.StartsWith(mtMinus)) Then
                             mbDumpKeystroke = True
                         End If
                     Else
@@ -251,8 +260,8 @@ Public Class ExtendedTextbox
                               
                 Case mtDecimal
                     If _mbDecimalPoint Then
-                        'Only one decimal point allowed
-                        If Text.IndexOf(CChar(mtDecimal)) > -1 Then
+                        'Only one decimal point allowed, the selected text being replaced
+                        If Text.Remove(SelectionStart, SelectionLength).IndexOf(CChar(mtDecimal)) > -1 Then
                             mbDumpKeystroke = True
                         Else
                             If mbConvertPeriod Then

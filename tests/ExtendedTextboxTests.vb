@@ -28,8 +28,16 @@ Public Class ExtendedTextboxTests
     Public Sub LesCasesDuJeuNeLaissentPasserQueLesChiffres()
 
         Using jeu As New Frm_Main()
-            ' Ni signe moins, ni virgule, ni séparateur de milliers ; le retour arrière passe.
-            Assert.Equal("0129" & ChrW(8), Taper(jeu.Box5, "0-1.2,a 9" & ChrW(8)))
+            Dim appuis As Integer, frappes As String = ""
+            AddHandler jeu.Box5.KeyDown, Sub() appuis += 1
+            AddHandler jeu.Box5.KeyPress, Sub(s, e) frappes &= e.KeyChar
+            ' Ni signe moins, ni virgule, ni séparateur de milliers ; le retour arrière et Ctrl+A, C,
+            ' V, X passent.
+            Dim raccourcis As String = ChrW(8) & ChrW(1) & ChrW(3) & ChrW(22) & ChrW(24)
+            Assert.Equal("0129" & raccourcis, Taper(jeu.Box5, "0-1.2,a 9" & raccourcis))
+            ' Les abonnés de la case reçoivent chaque touche.
+            Assert.Equal(14, appuis)
+            Assert.Equal("0-1.2,a 9" & raccourcis, frappes)
         End Using
 
     End Sub
@@ -56,8 +64,11 @@ Public Class ExtendedTextboxTests
             Dim simple As New ExtendedTextbox With {.Text = "4567", .HighlightText = False, .Top = 30}
             fenetre.Controls.AddRange({surlignee, simple})
             fenetre.Show()
+            Dim recus As Integer
+            AddHandler simple.GotFocus, Sub() recus += 1
 
             simple.Focus()
+            Assert.Equal(1, recus)
             Assert.Equal({4, 0}, {simple.SelectionStart, simple.SelectionLength})
             surlignee.Focus()
             Assert.Equal({0, 3}, {surlignee.SelectionStart, surlignee.SelectionLength})
@@ -73,8 +84,11 @@ Public Class ExtendedTextboxTests
             Dim brute As New ExtendedTextbox With {.TrimSpaces = False, .Top = 30}
             fenetre.Controls.AddRange({taillee, brute})
             fenetre.Show()
+            Dim quittee As String = Nothing
+            AddHandler taillee.Leave, Sub() quittee = taillee.Text
 
             Saisir(taillee, " 12 ", brute)
+            Assert.Equal("12", quittee)
             Saisir(brute, " 34 ", taillee)
             Assert.Equal("12", taillee.Text)
             Assert.Equal(" 34 ", brute.Text)
