@@ -34,10 +34,11 @@ Public Class ExtendedTextboxTests
             ' Ni signe moins, ni virgule, ni séparateur de milliers ; le retour arrière et Ctrl+A, C,
             ' V, X passent.
             Dim raccourcis As String = ChrW(8) & ChrW(1) & ChrW(3) & ChrW(22) & ChrW(24)
-            Assert.Equal("0129" & raccourcis, Taper(jeu.Box5, "0-1.2,a 9" & raccourcis))
+            Dim tapees As String = "0-1.2,a 9" & raccourcis
+            Assert.Equal("0129" & raccourcis, Taper(jeu.Box5, tapees))
             ' Les abonnés de la case reçoivent chaque touche.
-            Assert.Equal(14, appuis)
-            Assert.Equal("0-1.2,a 9" & raccourcis, frappes)
+            Assert.Equal(tapees.Length, appuis)
+            Assert.Equal(tapees, frappes)
         End Using
 
     End Sub
