@@ -15,7 +15,7 @@ Public Class Frm_Main
     ''' </summary>
     Private Shared ReadOnly rand As New Random()
     '##############################################################################################
-    Private Sub Frm_Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub Frm_Main_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
 
         'désactive le comportement d'un lien cliquable. Pour Tab
