@@ -40,19 +40,19 @@ Public Class Frm_Main
     '##############################################################################################
     Private Function IsMinSmallerThanMax() As Boolean
 
-        ' Besides the order of the bounds, the upper bound must also be at least 12.
-        Return NumberMin <= NumberMax And NumberMax >= 12
+        ' Besides the order of the bounds, the upper bound must also be at least iBorneInf.
+        Return NumberMin <= NumberMax And NumberMax >= iBorneInf
 
     End Function
     '##############################################################################################
     Private Sub VerifierValiditerDeMinEtMax(ByVal sender As Object, ByVal e As EventArgs)
 
         If CInt(ExtendedTextboxMin.Text) >= iBorneInf And CInt(ExtendedTextboxMax.Text) <= iBorneSup Then
-            If CInt(ExtendedTextboxMax.Text) < 12 Then
-                ExtendedTextboxMax.Text = "12"
+            If CInt(ExtendedTextboxMax.Text) < iBorneInf Then
+                ExtendedTextboxMax.Text = CStr(iBorneInf)
             End If
-            If CInt(ExtendedTextboxMin.Text) < 12 Then
-                ExtendedTextboxMin.Text = "12"
+            If CInt(ExtendedTextboxMin.Text) < iBorneInf Then
+                ExtendedTextboxMin.Text = CStr(iBorneInf)
             End If
         Else
             If sender Is ExtendedTextboxMax Then
@@ -110,9 +110,9 @@ Public Class Frm_Main
             End Try
 
         Else
-            ' Empty or non-numeric text falls back to "12". The resulting TextChanged updates
-            ' NumberMin.
-            ExtendedTextboxMin.Text = "12"
+            ' Empty or non-numeric text falls back to iBorneInf. The resulting TextChanged
+            ' updates NumberMin.
+            ExtendedTextboxMin.Text = CStr(iBorneInf)
         End If
 
     End Sub
@@ -159,9 +159,9 @@ Public Class Frm_Main
             End Try
 
         Else
-            ' Empty or non-numeric text falls back to "12". The resulting TextChanged updates
-            ' NumberMax.
-            ExtendedTextboxMax.Text = "12"
+            ' Empty or non-numeric text falls back to iBorneInf. The resulting TextChanged
+            ' updates NumberMax.
+            ExtendedTextboxMax.Text = CStr(iBorneInf)
         End If
 
     End Sub
