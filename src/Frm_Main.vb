@@ -174,10 +174,9 @@ Public Class Frm_Main
 
         ' The upper bound is NumberMax + 1 because Random.Next excludes it. NumberMin must not
         ' exceed NumberMax, or this throws.
-        Dim SomCrr As Integer = rand.Next(NumberMin, NumberMax + 1)
         ' Rounding down to a multiple of 3 makes S / 3 a whole number for the centre cell. The
         ' result can be up to 2 below the drawn value, e.g. 31 gives 30.
-        S = (SomCrr \ 3) * 3
+        S = (rand.Next(NumberMin, NumberMax + 1) \ 3) * 3
 
         ' affiche le total à atteindre
         LabelCible.Text = S
@@ -216,7 +215,7 @@ Public Class Frm_Main
         ' Chaque élément du tableau est un entier à 3 chiffres(1-9)
         ' qui définit 3 box à rendre invisibles.
         ' Ex: 678, ( sschéma 2) box invisibles: 6,7,8 .
-        Dim SIndex As Integer = 124
+        Dim SIndex As Integer
         Dim IndexBox() As Integer = {124, 125, 126, 127, 128, 129, _
                                      134, 135, 136, 137, 138, 139, _
                                      145, 146, _
@@ -247,18 +246,15 @@ Public Class Frm_Main
                                      678, 679, _
                                      689}
 
-        ' Random.Next excludes its upper bound, so hazard runs from 0 to 63.
-        Dim hazard As Integer = rand.Next(0, 64)
-
-
-        SIndex = IndexBox(hazard)
+        ' Random.Next excludes its upper bound, so the index runs from 0 to 63.
+        SIndex = IndexBox(rand.Next(0, 64))
         Dim u, d, t As Integer ' les trois boxes cachés
 
         ' The hundreds, tens and units digits of SIndex are three cell numbers. For example, 678
         ' gives u=6, d=7, t=8, matched against the Tag "1".."9" of each box.
-        u = CInt(SIndex \ 100)
-        d = CInt(SIndex - (100 * u)) \ 10
-        t = CInt(SIndex - 100 * u - 10 * d)
+        u = SIndex \ 100
+        d = (SIndex - 100 * u) \ 10
+        t = SIndex - 100 * u - 10 * d
 
 
         ' All cells are hidden before being filled, so they are not shown half updated. The next
@@ -392,7 +388,7 @@ Public Class Frm_Main
         ' pts starts at 1 to match "Partie n° 1" set in the designer. Each win moves the label on
         ' to the next game number.
         pts += 1
-        LinkLabelStop.Text = ("Partie n°" & pts.ToString)
+        LinkLabelStop.Text = "Partie n°" & pts.ToString
         ButtonGenerer.Enabled = True
 
         PlaySoundGagne()
