@@ -64,7 +64,6 @@ Public Class ExtendedTextbox
         mtDecimal = locNumFormat.NumberDecimalSeparator
         mtSeparator = locNumFormat.NumberGroupSeparator
         mtMinus = locNumFormat.NegativeSign
-        locNumFormat = Nothing
     End Sub
     
     <System.ComponentModel.Description("Extension Property: Sets whether or not one decimal point is accepted when the _Keystrokes property is set to NumbersOnly")> _
